@@ -1,0 +1,9 @@
+using System.Runtime.InteropServices;
+namespace Redemption
+{
+	/// <summary>
+	/// This delegate is not COM-visible and carries the OnModified notification to .NET handlers.
+	/// </summary>
+	[ComVisible(false)]
+	public delegate void IRDOMailEvents_OnModifiedEventHandler();
+}

@@ -1,0 +1,286 @@
+using System;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+using dispid = System.Runtime.InteropServices.DispIdAttribute;
+using ComTypes = System.Runtime.InteropServices.ComTypes;
+using COMException = System.Runtime.InteropServices.COMException;
+using DispatchWrapper = System.Runtime.InteropServices.DispatchWrapper;
+using Marshal = System.Runtime.InteropServices.Marshal;
+using UnknownWrapper = System.Runtime.InteropServices.UnknownWrapper;
+using System.Collections;
+
+namespace Redemption
+{
+    /// <summary>
+    /// The GUID must match the interface ID in the type library. 4160 marks the interface as dual
+    /// and dispatchable, so callers can reach members through the vtable and through IDispatch.
+    /// Members are bound by their declared position, so reordering, inserting or removing any of
+    /// them shifts every later call onto the wrong native slot.
+    /// </summary>
+    [Guid("3FE12D4F-CD08-4DAC-9DBB-D3107C63A169")]
+    [ComImport]
+    [TypeLibType(4160)]
+    public interface IRDOMeetingItem : IRDOMail
+    {
+        /// <summary>
+        /// Returns the numeric ID for the named property given by the property-set GUID string and
+        /// ID. ID is passed as a VARIANT, so it can hold either a string name or a number.
+        /// </summary>
+        [dispid(2)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        int GetIDsFromNames([In][MarshalAs(UnmanagedType.BStr)] string GUID, [In][MarshalAs(UnmanagedType.Struct)] object ID);
+        /// <summary>
+        /// Optional VARIANT parameters that the caller leaves out must be passed as Type.Missing,
+        /// not null, so the library treats them as omitted.
+        /// </summary>
+        [dispid(4)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        PropList GetPropList([In] int Flags, [In][Optional][MarshalAs(UnmanagedType.Struct)] object UseUnicode);
+        [dispid(1)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        NamedProperty GetNamesFromIDs([In][MarshalAs(UnmanagedType.IUnknown)] object MAPIProp, [In] int PropTag);
+        [dispid(5)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void CopyTo([In][MarshalAs(UnmanagedType.Struct)] object DestObj);
+        [dispid(6)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Save();
+        [dispid(70)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Send();
+        /// <summary>
+        /// Type is an optional VARIANT that selects the file format. If it is left as Type.Missing,
+        /// the library chooses the format.
+        /// </summary>
+        [dispid(71)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Import([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
+        [dispid(72)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void SaveAs([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
+        [dispid(55)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Delete([In][Optional][MarshalAs(UnmanagedType.Struct)] object DeleteFlags);
+        /// <summary>
+        /// Returns the item as it exists in DestFolder. Keep using the returned object rather than
+        /// the one the call was made on.
+        /// </summary>
+        [dispid(68)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail Move([In][MarshalAs(UnmanagedType.Interface)] RDOFolder DestFolder);
+        /// <summary>
+        /// Reply, ReplyAll and Forward each return a new, unsaved message. Nothing is stored or
+        /// sent until Save or Send is called on that result.
+        /// </summary>
+        [dispid(74)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail Reply();
+        [dispid(75)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail ReplyAll();
+        [dispid(76)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail Forward();
+        [dispid(83)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void AbortSubmit();
+        /// <summary>
+        /// Modal and ParentWnd are optional VARIANTs. ParentWnd takes a window handle that owns the
+        /// shown dialog.
+        /// </summary>
+        [dispid(84)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Display([In][MarshalAs(UnmanagedType.Struct)][Optional] object Modal, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        [dispid(85)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void PrintOut([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        [dispid(86)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void DoAction([In] rdoMessageAction Action, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        [dispid(87)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void DesignForm([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        /// <summary>
+        /// The large dispids identify members that belong to the type library's later interface
+        /// versions. They must stay exactly as declared, because late-bound calls resolve by these
+        /// numbers.
+        /// </summary>
+        [dispid(1610809505)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void CreateConversationIndex([In][MarshalAs(UnmanagedType.Interface)] RDOMail ParentMessage, [In][MarshalAs(UnmanagedType.Struct)][Optional] object SubjectPrefix);
+        /// <summary>
+        /// SuppressReceipt controls whether marking the item read also triggers a read receipt.
+        /// </summary>
+        [dispid(1610809498)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void MarkRead([In] bool SuppressReceipt);
+        /// <summary>
+        /// AddToCalendar decides whether the calendar entry linked to the meeting request is also
+        /// written into the calendar, or only returned.
+        /// </summary>
+        [dispid(1610874880)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOAppointmentItem GetAssociatedAppointment([In] bool AddToCalendar);
+    }
+    
+    /// <summary>
+    /// This interface has a single member, so its position is the first slot after the inherited
+    /// IDispatch methods.
+    /// </summary>
+    [Guid("CE2FA5A0-AC17-413A-AFC5-5E8A76CBAD61")]
+    [ComImport]
+    [TypeLibType(4160)]
+    public interface IRDONickName
+    {
+        [dispid(1610743814)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOAddressEntry GetAddressEntry();
+    }
+    
+    [Guid("61B2B0C1-5F1C-4DB8-8FF4-CF9BCB7C834B")]
+    [ComImport]
+    [TypeLibType(4160)]
+    public interface IRDONicknames : IEnumerable
+    {
+        /// <summary>
+        /// Index is passed through unchanged to the collection, so its base follows that
+        /// collection's own convention.
+        /// </summary>
+        [dispid(1610743811)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDONickName Item([In] int Index);
+        /// <summary>
+        /// Dispid -4 is DISPID_NEWENUM. The custom marshaler wraps the returned IEnumVARIANT as an
+        /// IEnumerator, which lets foreach work over the nicknames. The "new" keyword hides
+        /// IEnumerable.GetEnumerator so that the COM-bound version is used.
+        /// </summary>
+        [dispid(-4)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.5000.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new IEnumerator GetEnumerator();
+    }
+    
+    [Guid("5BA25695-866B-4043-8387-5E523079EB9A")]
+    [ComImport]
+    [TypeLibType(4160)]
+    public interface IRDONoteItem : IRDOMail
+    {
+        [dispid(2)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        int GetIDsFromNames([In][MarshalAs(UnmanagedType.BStr)] string GUID, [In][MarshalAs(UnmanagedType.Struct)] object ID);
+        [dispid(4)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        PropList GetPropList([In] int Flags, [In][Optional][MarshalAs(UnmanagedType.Struct)] object UseUnicode);
+        [dispid(1)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        NamedProperty GetNamesFromIDs([In][MarshalAs(UnmanagedType.IUnknown)] object MAPIProp, [In] int PropTag);
+        [dispid(5)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void CopyTo([In][MarshalAs(UnmanagedType.Struct)] object DestObj);
+        [dispid(6)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Save();
+        [dispid(70)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Send();
+        [dispid(71)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Import([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
+        [dispid(72)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void SaveAs([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
+        [dispid(55)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Delete([In][Optional][MarshalAs(UnmanagedType.Struct)] object DeleteFlags);
+        [dispid(68)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail Move([In][MarshalAs(UnmanagedType.Interface)] RDOFolder DestFolder);
+        [dispid(74)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail Reply();
+        [dispid(75)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail ReplyAll();
+        [dispid(76)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        RDOMail Forward();
+        [dispid(83)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void AbortSubmit();
+        [dispid(84)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Display([In][MarshalAs(UnmanagedType.Struct)][Optional] object Modal, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        [dispid(85)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void PrintOut([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        [dispid(86)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void DoAction([In] rdoMessageAction Action, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        [dispid(87)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void DesignForm([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
+        [dispid(1610809505)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void CreateConversationIndex([In][MarshalAs(UnmanagedType.Interface)] RDOMail ParentMessage, [In][MarshalAs(UnmanagedType.Struct)][Optional] object SubjectPrefix);
+        [dispid(1610809498)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void MarkRead([In] bool SuppressReceipt);
+    }
+    
+    [Guid("EA7B67A0-E213-49BD-9369-3E9970245286")]
+    [ComImport]
+    [TypeLibType(4160)]
+    public interface IRDOPOP3Account : IRDOAccount
+    {
+        /// <summary>
+        /// Delete and Save on this account apply to the account definition in the profile, not to
+        /// any messages.
+        /// </summary>
+        [dispid(12)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Delete();
+        [dispid(14)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Save();
+        /// <summary>
+        /// TypeLibFunc(64) marks these members as hidden. They must stay declared, so that any
+        /// member added after them still lands on the correct slot. They are not meant to be
+        /// called.
+        /// </summary>
+        [dispid(17)]
+        [TypeLibFunc(64)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void _ReservedMethod1();
+        [dispid(18)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(64)]
+        void _ReservedMethod2();
+        [dispid(19)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(64)]
+        void _ReservedMethod3();
+        [dispid(20)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(64)]
+        void _ReservedMethod4();
+        [dispid(21)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(64)]
+        void _ReservedMethod5();
+    }
+}

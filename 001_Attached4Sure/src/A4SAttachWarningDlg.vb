@@ -27,6 +27,21 @@ Public Class A4SAttachWarningDlg
     Private m_bMoving1 As Boolean
     Private m_bMoving2 As Boolean
 
+    ''' <summary>
+    ''' Creates the two banner downloads, top to img1 and bottom to img2 in the temp folder, each on
+    ''' a thread of its own that Load starts; both report to FinishedDownloaded.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+
+        th1 = New ThreadDownload(A4SOutlookControl.sURL_DownPicTop, Path.Combine(A4SOutlookControl.sFileDir, "img1"))
+        th2 = New ThreadDownload(A4SOutlookControl.sURL_DownPicBottom, Path.Combine(A4SOutlookControl.sFileDir, "img2"))
+        AddHandler th1.FinishedDownloading, AddressOf FinishedDownloaded
+        AddHandler th2.FinishedDownloading, AddressOf FinishedDownloaded
+        Thread1 = New Thread(AddressOf th1.Download)
+        Thread2 = New Thread(AddressOf th2.Download)
+    End Sub
+
 #End Region
 
 #Region "Private Methods"

@@ -165,6 +165,8 @@ Public Class A4SOutlookControl
 
                         If Not AdPics.picAdTop.Image Is Nothing Then
                             AdPics.picAdTop.Image.Dispose()
+                        End If
+                        If Not AdPics.picAdBottom.Image Is Nothing Then
                             AdPics.picAdBottom.Image.Dispose()
                         End If
 

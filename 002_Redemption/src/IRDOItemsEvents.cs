@@ -44,4 +44,17 @@ namespace Redemption
         [DispId(4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void CollectionModified();
     }
+
+    /// <summary>
+    /// .NET view of the items events. The runtime creates the provider named here for the source
+    /// object and hands every add and remove to it.
+    /// </summary>
+    [ComEventInterface(typeof(IRDOItemsEvents), typeof(IRDOItemsEvents_EventProvider)), ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface IRDOItemsEvents_Event
+    {
+        event IRDOItemsEvents_ItemChangeEventHandler ItemChange;
+        event IRDOItemsEvents_ItemAddEventHandler ItemAdd;
+        event IRDOItemsEvents_ItemRemoveEventHandler ItemRemove;
+        event IRDOItemsEvents_CollectionModifiedEventHandler CollectionModified;
+    }
 }

@@ -7,6 +7,5 @@ namespace Redemption
     /// strings.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType((short) 16)]
     public delegate void IRDOStoreEvents_OnMessageModifiedExEventHandler([In, MarshalAs(UnmanagedType.BStr)] string EnrtryID, [In, MarshalAs(UnmanagedType.BStr)] string ParentEntryID);
 }

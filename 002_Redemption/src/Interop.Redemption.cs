@@ -359,6 +359,50 @@ namespace Redemption {
         }
         
         /// <summary>
+        /// The events of IRDOItemsEvents_Event, each handed to the add and remove methods above.
+        /// </summary>
+        event Redemption.IRDOItemsEvents_ItemChangeEventHandler Redemption.IRDOItemsEvents_Event.ItemChange {
+            add { add_ItemChange(value); }
+            remove { remove_ItemChange(value); }
+        }
+        
+        event Redemption.IRDOItemsEvents_ItemAddEventHandler Redemption.IRDOItemsEvents_Event.ItemAdd {
+            add { add_ItemAdd(value); }
+            remove { remove_ItemAdd(value); }
+        }
+        
+        event Redemption.IRDOItemsEvents_ItemRemoveEventHandler Redemption.IRDOItemsEvents_Event.ItemRemove {
+            add { add_ItemRemove(value); }
+            remove { remove_ItemRemove(value); }
+        }
+        
+        event Redemption.IRDOItemsEvents_CollectionModifiedEventHandler Redemption.IRDOItemsEvents_Event.CollectionModified {
+            add { add_CollectionModified(value); }
+            remove { remove_CollectionModified(value); }
+        }
+        
+        /// <summary>
+        /// Unadvises every sink still attached, then releases the connection point as the last
+        /// remove does. Without a connection point nothing is attached and nothing is done.
+        /// </summary>
+        public void Finalize() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if (m_ConnectionPoint != null) {
+                    foreach (Redemption.IRDOItemsEvents_SinkHelper tempSinkHelper in m_aEventSinkHelpers) {
+                        m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
         /// The container is only cast and stored here. The cast throws if the object is not a
         /// connection point container, and no connection point is looked up until the first add.
         /// </summary>
@@ -694,6 +738,50 @@ namespace Redemption {
 						 }
 						break;
                     }
+                }
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        /// The events of IRDOStoresEvents_Event, each handed to the add and remove methods above.
+        /// </summary>
+        event Redemption.IRDOStoresEvents_StoreChangeEventHandler Redemption.IRDOStoresEvents_Event.StoreChange {
+            add { add_StoreChange(value); }
+            remove { remove_StoreChange(value); }
+        }
+        
+        event Redemption.IRDOStoresEvents_StoreAddEventHandler Redemption.IRDOStoresEvents_Event.StoreAdd {
+            add { add_StoreAdd(value); }
+            remove { remove_StoreAdd(value); }
+        }
+        
+        event Redemption.IRDOStoresEvents_StoreRemoveEventHandler Redemption.IRDOStoresEvents_Event.StoreRemove {
+            add { add_StoreRemove(value); }
+            remove { remove_StoreRemove(value); }
+        }
+        
+        event Redemption.IRDOStoresEvents_CollectionModifiedEventHandler Redemption.IRDOStoresEvents_Event.CollectionModified {
+            add { add_CollectionModified(value); }
+            remove { remove_CollectionModified(value); }
+        }
+        
+        /// <summary>
+        /// Unadvises every sink still attached, then releases the connection point as the last
+        /// remove does. Without a connection point nothing is attached and nothing is done.
+        /// </summary>
+        public void Finalize() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if (m_ConnectionPoint != null) {
+                    foreach (Redemption.IRDOStoresEvents_SinkHelper tempSinkHelper in m_aEventSinkHelpers) {
+                        m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
                 }
             }
             finally {

@@ -242,6 +242,47 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(7)]
         bool FindNext([In] bool Forward = true);
     }
+    /// <summary>
+    /// Members shared by the Safe*Item interfaces: Item takes the Outlook item to wrap, Body reads
+    /// that item's body.
+    /// </summary>
+    [Guid("DA4973F3-5E7A-4FAF-BD39-16007ABE2830"), TypeLibType(4160), ComImport]
+    public interface _ISafeItem
+    {
+        [DispId(1)]
+        object Item { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.IDispatch)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: MarshalAs(UnmanagedType.IDispatch)] set; }
+        [DispId(2)]
+        string Body { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+    }
+    /// <summary>
+    /// Coclass interface: it shares the IID of ISafeMailItem, and New creates SafeMailItemClass.
+    /// </summary>
+    [Guid("0A95BE2D-1543-46BE-AD6D-18653034BF87"), CoClass(typeof(SafeMailItemClass)), ComImport]
+    public interface SafeMailItem : ISafeMailItem
+    {
+    }
+    /// <summary>
+    /// Creating it activates the server registered under this CLSID; every member is extern.
+    /// </summary>
+    [Guid("3DCA7688-A90B-40BC-A942-27FFE909FB96"), ClassInterface(ClassInterfaceType.None), ComImport]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class SafeMailItemClass : ISafeMailItem, SafeMailItem
+    {
+        [DispId(1)]
+        public extern virtual object Item { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.IDispatch)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: MarshalAs(UnmanagedType.IDispatch)] set; }
+        [DispId(2)]
+        public extern virtual string Body { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
+        public extern virtual int GetIDsFromNames([In, MarshalAs(UnmanagedType.BStr)] string GUID, [In, MarshalAs(UnmanagedType.Struct)] object ID);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(61557)]
+        public extern virtual void Send();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245936)]
+        public extern virtual void Import([In, MarshalAs(UnmanagedType.BStr)] string Path, [In] int Type = 3);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(61521)]
+        public extern virtual void SaveAs([In, MarshalAs(UnmanagedType.BStr)] string Path, [In, Optional, MarshalAs(UnmanagedType.Struct)] object Type);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245938)]
+        public extern virtual void CopyTo([In, MarshalAs(UnmanagedType.Struct)] object Item);
+    }
 }
 
     #pragma warning restore 618

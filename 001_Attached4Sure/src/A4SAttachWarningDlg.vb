@@ -29,15 +29,17 @@ Public Class A4SAttachWarningDlg
 
     ''' <summary>
     ''' Creates the two banner downloads, top to img1 and bottom to img2 in the temp folder, each on
-    ''' a thread of its own that Load starts; both report to FinishedDownloaded.
+    ''' a thread of its own that Load starts. Both report to FinishedDownloaded on the dialog's
+    ''' thread, where the timer also changes the form.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
 
+        Dim ui As SynchronizationContext = SynchronizationContext.Current
         th1 = New ThreadDownload(A4SOutlookControl.sURL_DownPicTop, Path.Combine(A4SOutlookControl.sFileDir, "img1"))
         th2 = New ThreadDownload(A4SOutlookControl.sURL_DownPicBottom, Path.Combine(A4SOutlookControl.sFileDir, "img2"))
-        AddHandler th1.FinishedDownloading, AddressOf FinishedDownloaded
-        AddHandler th2.FinishedDownloading, AddressOf FinishedDownloaded
+        AddHandler th1.FinishedDownloading, Sub(sFile, bDownloaded) ui.Post(Sub(state) FinishedDownloaded(sFile, bDownloaded), Nothing)
+        AddHandler th2.FinishedDownloading, Sub(sFile, bDownloaded) ui.Post(Sub(state) FinishedDownloaded(sFile, bDownloaded), Nothing)
         Thread1 = New Thread(AddressOf th1.Download)
         Thread2 = New Thread(AddressOf th2.Download)
     End Sub

@@ -46,7 +46,7 @@ Public Class AddInTests
             Assert.NotNull(Registry.LocalMachine.OpenSubKey(Advised))
             Assert.Empty(Host.Answer(closeNotice, start))
         Finally
-            If Not wasAdvised Then Registry.LocalMachine.DeleteSubKey(Advised, False)
+            If wasAdvised Then Registry.LocalMachine.CreateSubKey(Advised) Else Registry.LocalMachine.DeleteSubKey(Advised, False)
         End Try
     End Sub
 

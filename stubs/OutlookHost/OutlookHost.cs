@@ -89,7 +89,7 @@ namespace OutlookHost
         public MailItem Compose(string body, int attachments)
         {
             MailItem mail = new MailItem(body, attachments);
-            m_ActiveInspector = new Inspector(mail);
+            m_ActiveInspector = new Inspector();
             return mail;
         }
 
@@ -222,13 +222,7 @@ namespace OutlookHost
 
     public class Inspector : Outlook.Inspector
     {
-        public readonly MailItem CurrentItem;
         public int Displayed;
-
-        public Inspector(MailItem item)
-        {
-            CurrentItem = item;
-        }
 
         public void Display(object Modal)
         {

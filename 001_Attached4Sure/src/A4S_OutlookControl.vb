@@ -169,6 +169,7 @@ Public Class A4SOutlookControl
                         If Not AdPics.picAdBottom.Image Is Nothing Then
                             AdPics.picAdBottom.Image.Dispose()
                         End If
+                        AdPics.Dispose()
 
                         ' Only OK and Cancel change the flag. Any other result keeps Cancel's
                         ' prior value.
@@ -179,7 +180,11 @@ Public Class A4SOutlookControl
                                 Cancel = True
                         End Select
                         ' fixes the bug not displaying the outlook editor after the first one popup 
-                        Connect.olApplication.ActiveInspector().Display()
+                        ' A mail sent with no inspector open, such as an inline reply, has none to show.
+                        Dim olInspector As Outlook.Inspector = Connect.olApplication.ActiveInspector()
+                        If Not olInspector Is Nothing Then
+                            olInspector.Display()
+                        End If
                     End If
                 Else
                     Cancel = False
@@ -254,9 +259,8 @@ Public Class A4SOutlookControl
             ' CR/LF line ends yield empty entries, which are skipped by the length and prefix
             ' checks.
             Dim swArray As String() = strP.Split(ControlChars.Cr, ControlChars.Lf, ControlChars.Cr)
-            ' A list of one line with no line break gives a single entry, and nothing is
-            ' searched.
-            If UBound(swArray) > 0 Then ' if contains valid rules
+            ' A list of one line with no line break gives a single entry, which is searched too.
+            If UBound(swArray) >= 0 Then ' if contains valid rules
                 ' case * - cut all text after the word
                 Dim i As Integer
                 Dim pos As Integer = 0

@@ -51,8 +51,10 @@ Imports Microsoft.Win32
                 ' Created after the dialog closes, so the notice appears once per machine. If
                 ' creating it throws, the error is shown and the notice repeats at the next
                 ' start.
-                Registry.LocalMachine.CreateSubKey("Software\\Microsoft\\Office\\Outlook\\AddIns\\Attached4Sure.Connect\\A4SAdvised")
+                Registry.LocalMachine.CreateSubKey("Software\\Microsoft\\Office\\Outlook\\AddIns\\Attached4Sure.Connect\\A4SAdvised").Close()
 
+            Else
+                regkey.Close()
             End If
 
             Dim AdPics As New A4SAttachWarningDlg

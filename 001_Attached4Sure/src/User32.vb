@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Public Class User32
 
     Public Declare Function GetAsyncKeyState Lib "user32" ( _
-                  ByVal vKey As Long) As Integer
+                  ByVal vKey As Integer) As Integer
 
     Public Shared Function LeftButton() As Boolean
         ' Key code 1 is the left mouse button. &H8000 means it is down now.

@@ -31,6 +31,11 @@ Public Class SendCheckTests
 
     <Fact>
     Public Sub WarningDialogOkAndEnterSendTheMailAndEscapeHoldsIt()
+        ' Held also when no inspector is open, as for an inline reply.
+        Dim went As Boolean = True
+        Host.Answer(Sub(f) Host.Press(f, Keys.Escape), Sub() went = m_App.Send(New OutlookHost.MailItem("Please find the report attached.", 0)))
+        Assert.False(went)
+
         Assert.True(Send("Please find the report attached.", 0, Sub(dlg) dlg.OK_Button.PerformClick()))
         Assert.True(Send("Please find the report attached.", 0, Sub(dlg) Host.Press(dlg, Keys.Enter)))
 
@@ -72,7 +77,7 @@ Public Class SendCheckTests
 
         Assert.True(A4SOutlookControl.FindText("enclosed" & vbCrLf & "attach", "Attached is the plan, the list is Enclosed.", word))
         Assert.Equal("Enclosed", word)
-        Assert.False(A4SOutlookControl.FindText("attach", "Attached is the plan.", word))
+        Assert.False(A4SOutlookControl.FindText("attach", "See you tomorrow.", word))
         Assert.Equal("", word)
     End Sub
 

@@ -160,6 +160,10 @@ namespace Redemption {
             Redemption.IRDOItemsEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 // The count is read once. Removing shifts later entries down, but the loop always
                 // exits right after a removal, so the stale bound is never used past that point.
                 tempEventCount = m_aEventSinkHelpers.Count;
@@ -224,6 +228,10 @@ namespace Redemption {
             Redemption.IRDOItemsEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 tempEventCount = m_aEventSinkHelpers.Count;
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOItemsEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
@@ -280,6 +288,10 @@ namespace Redemption {
             Redemption.IRDOItemsEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 tempEventCount = m_aEventSinkHelpers.Count;
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOItemsEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
@@ -335,6 +347,10 @@ namespace Redemption {
             Redemption.IRDOItemsEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 tempEventCount = m_aEventSinkHelpers.Count;
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOItemsEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
@@ -552,6 +568,10 @@ namespace Redemption {
             Redemption.IRDOStoresEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 // The bound is taken once. This is safe because the loop breaks right after
                 // RemoveAt.
                 tempEventCount = m_aEventSinkHelpers.Count;
@@ -612,6 +632,10 @@ namespace Redemption {
             Redemption.IRDOStoresEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 tempEventCount = m_aEventSinkHelpers.Count;
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOStoresEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
@@ -667,6 +691,10 @@ namespace Redemption {
             Redemption.IRDOStoresEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 tempEventCount = m_aEventSinkHelpers.Count;
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOStoresEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
@@ -722,6 +750,10 @@ namespace Redemption {
             Redemption.IRDOStoresEvents_SinkHelper tempSinkHelper;
             System.Threading.Monitor.Enter(this);
             try {
+                // Before any add, or once the last remove cleared it, there is no sink list.
+                if ((m_aEventSinkHelpers == null)) {
+                    return;
+                }
                 tempEventCount = m_aEventSinkHelpers.Count;
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOStoresEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));

@@ -91,6 +91,17 @@ namespace Redemption.Tests
         }
 
         [Fact]
+        public void RemovingAHandlerBeforeAnyAddLeavesTheSourceAlone()
+        {
+            Source source = new Source();
+
+            source.Events<IRDOItemsEvents_Event>().CollectionModified -= () => { };
+            source.Events<IRDOStoresEvents_Event>().StoreRemove -= key => { };
+
+            Assert.Empty(source.Points);
+        }
+
+        [Fact]
         public void StoresEventsReachTheirHandlersThroughOneSinkEach()
         {
             Source source = new Source();

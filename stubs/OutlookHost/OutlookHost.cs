@@ -1,7 +1,7 @@
 // Stand-in for Outlook: loads the add-in by its ProgId and calls it through IDTExtensibility2,
 // composes one mail in an inspector and sends it. Sending fires ItemSend at every sink advised
-// on the application's events connection point, by DISPID as Outlook calls it; a sink that sets
-// Cancel holds the mail.
+// on the application's events connection point, through the sink's events interface by DISPID as
+// Outlook calls it; a sink that sets Cancel holds the mail.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -102,7 +102,7 @@ namespace OutlookHost
             bool cancel = false;
             foreach (object sink in Events.Sinks)
             {
-                MethodInfo itemSend = sink.GetType().GetMethods().FirstOrDefault(m =>
+                MethodInfo itemSend = Events.EventsInterface(sink).GetMethods().FirstOrDefault(m =>
                 {
                     DispIdAttribute dispId = m.GetCustomAttribute<DispIdAttribute>();
                     return dispId != null && dispId.Value == DISPID_ItemSend;
@@ -131,6 +131,7 @@ namespace OutlookHost
     {
         private readonly UCOMIConnectionPointContainer m_Container;
         private readonly Guid m_Iid;
+        private const int CONNECT_E_CANNOTCONNECT = unchecked((int)0x80040202);
         private readonly Dictionary<int, object> m_Sinks = new Dictionary<int, object>();
         private int m_LastCookie;
 
@@ -145,8 +146,17 @@ namespace OutlookHost
             get { return m_Sinks.Values.ToArray(); }
         }
 
+        /// <summary>
+        /// The interface by which the sink answers this point's IID, as COM's QueryInterface finds it.
+        /// </summary>
+        public Type EventsInterface(object sink)
+        {
+            return sink.GetType().GetInterfaces().FirstOrDefault(i => i.GUID == m_Iid);
+        }
+
         public void Advise(object pUnkSink, out int pdwCookie)
         {
+            if (EventsInterface(pUnkSink) == null) throw new COMException("The sink does not implement the events interface.", CONNECT_E_CANNOTCONNECT);
             pdwCookie = ++m_LastCookie;
             m_Sinks.Add(pdwCookie, pUnkSink);
         }

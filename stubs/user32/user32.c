@@ -2,7 +2,7 @@
  * 0x8000 set while the button is down. Other keys read as up. */
 #include <X11/Xlib.h>
 
-int GetAsyncKeyState(long key)
+int GetAsyncKeyState(int key)
 {
     unsigned int button = key == 1 ? Button1Mask : key == 2 ? Button3Mask : key == 4 ? Button2Mask : 0;
     Display *display;

@@ -4,7 +4,7 @@ Imports Outlook = Microsoft.Office.Interop.Outlook
 
 Namespace OutlookAppEvents10
     Public Class A4SOutlookHelper
-        Implements IDisposable
+        Implements IDisposable, DOutlookApplicationEvents_10
 
         Private m_oConnectionPoint As UCOMIConnectionPoint
         Private m_Cookie As Integer
@@ -52,7 +52,8 @@ Namespace OutlookAppEvents10
         ''' Outlook calls the sink by this DISPID, not by name, so it must stay the ItemSend id.
         ''' </summary>
         <DispIdAttribute(61442)> _
-        Public Sub ItemSend(ByVal Item As Object, ByRef Cancel As Boolean)
+        Public Sub ItemSend(ByVal Item As Object, ByRef Cancel As Boolean) _
+             Implements DOutlookApplicationEvents_10.ItemSend
             A4SOutlookControl.ItemSend(Item, Cancel)
         End Sub
     End Class

@@ -7,6 +7,7 @@ Namespace OutlookAppEvents10
 		''' <summary>
 		''' Cancel is ByRef so setting it True stops Outlook sending the item.
 		''' </summary>
+		<System.Runtime.InteropServices.DispIdAttribute(61442)> _
 		Sub ItemSend(ByVal Item As Object, ByRef Cancel As Boolean)
 	End Interface
 End Namespace

@@ -104,13 +104,13 @@ Public Class A4SOutlookControl
             Dim olMail As Outlook.MailItem = CType(Item, Outlook.MailItem)
             'check if the attachment already exists
             If olMail.Attachments.Count = 0 Then 'if not
-                Dim sWords As String = ""
+                Dim sErrInfo As String = ""
                 Dim sFoundWord As String = ""
                 ' The return value is the word list. The ByRef argument receives only an error
                 ' message.
-                Dim sResult As String = GetFileContents(sWordDir & "\words.txt", sWords)  ' read the text file, which contains search words
+                Dim sWords As String = GetFileContents(sWordDir & "\words.txt", sErrInfo)  ' read the text file, which contains search words
                 ' Empty error text means the file was read.
-                If sWords = "" Then ' file was read and makes sense
+                If sErrInfo = "" Then ' file was read and makes sense
                     Dim sBody As String = "" ' get the body of email
                     Dim bSaved As Boolean = olMail.Saved
                     Try
@@ -125,9 +125,7 @@ Public Class A4SOutlookControl
 
                     ' The return value is not needed, because sFoundWord stays empty when
                     ' nothing matched.
-                    If Not FindText(sResult, sBody, sFoundWord) Then
-
-                    End If
+                    FindText(sWords, sBody, sFoundWord)
 
                     If sFoundWord.Length > 0 Then ' and if something found, show dialog
                         Dim AdPics As New A4SAttachWarningDlg

@@ -77,18 +77,15 @@ Imports Microsoft.Win32
         applicationObject = application
         addInInstance = addInInst
 
-        Dim olApp As Outlook.Application = CType(applicationObject, Outlook.Application)
-
         m_olApp = CType(applicationObject, Outlook.Application)
         m_oAppEvents = New OutlookAppEvents10.A4SOutlookHelper
         ' The helper ignores later SetupConnection calls once it has advised.
         m_oAppEvents.SetupConnection(m_olApp)
 
-        Dim mapi As Outlook.NameSpace = olApp.GetNamespace("MAPI")
+        Dim mapi As Outlook.NameSpace = m_olApp.GetNamespace("MAPI")
         ' With every argument omitted, Logon uses the default profile or the session already
         ' open.
         mapi.Logon(, , , )
-        Dim ProfileName As String
     End Sub
 
 End Class

@@ -7,8 +7,8 @@ Public Class User32
                   ByVal vKey As Integer) As Integer
 
     Public Shared Function LeftButton() As Boolean
-        ' Key code 1 is the left mouse button. &H8000 means it is down now.
-        Return (GetAsyncKeyState(1) And &H8000) <> 0
+        ' &H8000 means the key, here the left mouse button, is down now.
+        Return (GetAsyncKeyState(Keys.LButton) And &H8000) <> 0
     End Function
 
 End Class

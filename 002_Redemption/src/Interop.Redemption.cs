@@ -25,7 +25,7 @@ namespace Redemption {
         /// CollectionModified handler.
         /// </summary>
         public void CollectionModified() {
-            if ((System.MulticastDelegate)m_CollectionModifiedDelegate != null) {
+            if (m_CollectionModifiedDelegate != null) {
                 m_CollectionModifiedDelegate();
                 return;
             }
@@ -36,7 +36,7 @@ namespace Redemption {
         /// sink holds an ItemRemove handler.
         /// </summary>
         public void ItemRemove(string id) {
-            if ((System.MulticastDelegate)m_ItemRemoveDelegate != null) {
+            if (m_ItemRemoveDelegate != null) {
                 m_ItemRemoveDelegate(id);
                 return;
             }
@@ -46,7 +46,7 @@ namespace Redemption {
         /// Forwards the added item unchanged to the ItemAdd handler, if this sink holds one.
         /// </summary>
         public void ItemAdd(RDOMail item) {
-            if ((System.MulticastDelegate)m_ItemAddDelegate != null) {
+            if (m_ItemAddDelegate != null) {
                 m_ItemAddDelegate(item);
                 return;
             }
@@ -56,7 +56,7 @@ namespace Redemption {
         /// Forwards the changed item unchanged to the ItemChange handler, if this sink holds one.
         /// </summary>
         public void ItemChange(RDOMail item) {
-            if ((System.MulticastDelegate)m_ItemChangeDelegate != null) {
+            if (m_ItemChangeDelegate != null) {
                 m_ItemChangeDelegate(item);
                 return;
             }
@@ -170,7 +170,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOItemsEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_CollectionModifiedDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_CollectionModifiedDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_CollectionModifiedDelegate.Equals(handler)))) {
                         // The sink is dropped from the list before Unadvise. The decision that
                         // follows uses the count taken before the removal.
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
@@ -236,7 +236,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOItemsEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_ItemRemoveDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_ItemRemoveDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_ItemRemoveDelegate.Equals(handler)))) {
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
                         m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                         if ((tempEventCount > 1)) {
@@ -296,7 +296,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOItemsEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_ItemAddDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_ItemAddDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_ItemAddDelegate.Equals(handler)))) {
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
                         m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                         if ((tempEventCount > 1)) {
@@ -355,7 +355,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOItemsEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_ItemChangeDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_ItemChangeDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_ItemChangeDelegate.Equals(handler)))) {
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
                         m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                         if ((tempEventCount > 1)) {
@@ -453,7 +453,7 @@ namespace Redemption {
         public int m_dwCookie;
         
         public void CollectionModified() {
-            if ((System.MulticastDelegate)m_CollectionModifiedDelegate != null) {
+            if (m_CollectionModifiedDelegate != null) {
                 m_CollectionModifiedDelegate();
                 return;
             }
@@ -463,21 +463,21 @@ namespace Redemption {
         /// Forwards the id of the removed store to the StoreRemove handler, if this sink holds one.
         /// </summary>
         public void StoreRemove(string id) {
-            if ((System.MulticastDelegate)m_StoreRemoveDelegate != null) {
+            if (m_StoreRemoveDelegate != null) {
                 m_StoreRemoveDelegate(id);
                 return;
             }
         }
         
         public void StoreAdd(RDOStore store) {
-            if ((System.MulticastDelegate)m_StoreAddDelegate != null) {
+            if (m_StoreAddDelegate != null) {
                 m_StoreAddDelegate(store);
                 return;
             }
         }
         
         public void StoreChange(RDOStore store) {
-            if ((System.MulticastDelegate)m_StoreChangeDelegate != null) {
+            if (m_StoreChangeDelegate != null) {
                 m_StoreChangeDelegate(store);
                 return;
             }
@@ -578,7 +578,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOStoresEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_CollectionModifiedDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_CollectionModifiedDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_CollectionModifiedDelegate.Equals(handler)))) {
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
                         m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                         // Other sinks still rely on the connection point, so it is kept.
@@ -640,7 +640,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOStoresEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_StoreRemoveDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_StoreRemoveDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_StoreRemoveDelegate.Equals(handler)))) {
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
                         m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                         if ((tempEventCount > 1)) {
@@ -699,7 +699,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOStoresEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_StoreAddDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_StoreAddDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_StoreAddDelegate.Equals(handler)))) {
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
                         m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                         if ((tempEventCount > 1)) {
@@ -758,7 +758,7 @@ namespace Redemption {
                 for (tempLoopCounter = 0; (tempLoopCounter < tempEventCount); tempLoopCounter = (tempLoopCounter + 1)) {
                     tempSinkHelper = ((Redemption.IRDOStoresEvents_SinkHelper)(m_aEventSinkHelpers[tempLoopCounter]));
                     if (((tempSinkHelper.m_StoreChangeDelegate != null) 
-                                && (System.Convert.ToBoolean(((System.Delegate)tempSinkHelper.m_StoreChangeDelegate).Equals(handler))))) {
+                                && (tempSinkHelper.m_StoreChangeDelegate.Equals(handler)))) {
                         m_aEventSinkHelpers.RemoveAt(tempLoopCounter);
                         m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                         if ((tempEventCount > 1)) {

@@ -95,27 +95,7 @@ namespace Redemption {
         /// </summary>
         private void Init() {
             System.Runtime.InteropServices.UCOMIConnectionPoint tempConnectionPoint = null;
-            System.Guid tempGuid;
-            byte[] tempByte = new byte[16];
-            tempByte[0] = (byte)208;
-            tempByte[1] = (byte)92;
-            tempByte[2] = (byte)91;
-            tempByte[3] = (byte)14;
-            tempByte[4] = (byte)99;
-            tempByte[5] = (byte)124;
-            tempByte[6] = (byte)63;
-            tempByte[7] = (byte)78;
-            tempByte[8] = (byte)184;
-            tempByte[9] = (byte)6;
-            tempByte[10] = (byte)83;
-            tempByte[11] = (byte)114;
-            tempByte[12] = (byte)198;
-            tempByte[13] = (byte)130;
-            tempByte[14] = (byte)67;
-            tempByte[15] = (byte)202;
-            // The 16 bytes above form the interface id used to ask the container for the matching
-            // connection point.
-            tempGuid = new System.Guid(tempByte);
+            System.Guid tempGuid = typeof(Redemption.IRDOItemsEvents).GUID;
             m_ConnectionPointContainer.FindConnectionPoint(ref tempGuid, out tempConnectionPoint);
             m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -510,26 +490,7 @@ namespace Redemption {
         /// </summary>
         private void Init() {
             System.Runtime.InteropServices.UCOMIConnectionPoint tempConnectionPoint = null;
-            System.Guid tempGuid;
-            byte[] tempByte = new byte[16];
-            tempByte[0] = (byte)195;
-            tempByte[1] = (byte)172;
-            tempByte[2] = (byte)45;
-            tempByte[3] = (byte)0;
-            tempByte[4] = (byte)143;
-            tempByte[5] = (byte)254;
-            tempByte[6] = (byte)206;
-            tempByte[7] = (byte)68;
-            tempByte[8] = (byte)168;
-            tempByte[9] = (byte)119;
-            tempByte[10] = (byte)36;
-            tempByte[11] = (byte)186;
-            tempByte[12] = (byte)12;
-            tempByte[13] = (byte)235;
-            tempByte[14] = (byte)144;
-            tempByte[15] = (byte)87;
-            // These 16 bytes form the interface id passed to FindConnectionPoint.
-            tempGuid = new System.Guid(tempByte);
+            System.Guid tempGuid = typeof(Redemption.IRDOStoresEvents).GUID;
             m_ConnectionPointContainer.FindConnectionPoint(ref tempGuid, out tempConnectionPoint);
             m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new System.Collections.ArrayList();

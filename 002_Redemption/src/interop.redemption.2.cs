@@ -1,12 +1,6 @@
 using System;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
-using dispid = System.Runtime.InteropServices.DispIdAttribute;
-using ComTypes = System.Runtime.InteropServices.ComTypes;
-using COMException = System.Runtime.InteropServices.COMException;
-using DispatchWrapper = System.Runtime.InteropServices.DispatchWrapper;
-using Marshal = System.Runtime.InteropServices.Marshal;
-using UnknownWrapper = System.Runtime.InteropServices.UnknownWrapper;
 using System.Collections;
 
 namespace Redemption
@@ -26,48 +20,48 @@ namespace Redemption
         /// Returns the numeric ID for the named property given by the property-set GUID string and
         /// ID. ID is passed as a VARIANT, so it can hold either a string name or a number.
         /// </summary>
-        [dispid(2)]
+        [DispId(2)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         int GetIDsFromNames([In][MarshalAs(UnmanagedType.BStr)] string GUID, [In][MarshalAs(UnmanagedType.Struct)] object ID);
         /// <summary>
         /// Optional VARIANT parameters that the caller leaves out must be passed as Type.Missing,
         /// not null, so the library treats them as omitted.
         /// </summary>
-        [dispid(4)]
+        [DispId(4)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         PropList GetPropList([In] int Flags, [In][Optional][MarshalAs(UnmanagedType.Struct)] object UseUnicode);
-        [dispid(1)]
+        [DispId(1)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         NamedProperty GetNamesFromIDs([In][MarshalAs(UnmanagedType.IUnknown)] object MAPIProp, [In] int PropTag);
-        [dispid(5)]
+        [DispId(5)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void CopyTo([In][MarshalAs(UnmanagedType.Struct)] object DestObj);
-        [dispid(6)]
+        [DispId(6)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Save();
-        [dispid(70)]
+        [DispId(70)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Send();
         /// <summary>
         /// Type is an optional VARIANT that selects the file format. If it is left as Type.Missing,
         /// the library chooses the format.
         /// </summary>
-        [dispid(71)]
+        [DispId(71)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Import([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
-        [dispid(72)]
+        [DispId(72)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void SaveAs([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
-        [dispid(55)]
+        [DispId(55)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Delete([In][Optional][MarshalAs(UnmanagedType.Struct)] object DeleteFlags);
         /// <summary>
         /// Returns the item as it exists in DestFolder. Keep using the returned object rather than
         /// the one the call was made on.
         /// </summary>
-        [dispid(68)]
+        [DispId(68)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail Move([In][MarshalAs(UnmanagedType.Interface)] RDOFolder DestFolder);
@@ -75,35 +69,35 @@ namespace Redemption
         /// Reply, ReplyAll and Forward each return a new, unsaved message. Nothing is stored or
         /// sent until Save or Send is called on that result.
         /// </summary>
-        [dispid(74)]
+        [DispId(74)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail Reply();
-        [dispid(75)]
+        [DispId(75)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail ReplyAll();
-        [dispid(76)]
+        [DispId(76)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail Forward();
-        [dispid(83)]
+        [DispId(83)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void AbortSubmit();
         /// <summary>
         /// Modal and ParentWnd are optional VARIANTs. ParentWnd takes a window handle that owns the
         /// shown dialog.
         /// </summary>
-        [dispid(84)]
+        [DispId(84)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Display([In][MarshalAs(UnmanagedType.Struct)][Optional] object Modal, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
-        [dispid(85)]
+        [DispId(85)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void PrintOut([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
-        [dispid(86)]
+        [DispId(86)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void DoAction([In] rdoMessageAction Action, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
-        [dispid(87)]
+        [DispId(87)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void DesignForm([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
         /// <summary>
@@ -111,20 +105,20 @@ namespace Redemption
         /// versions. They must stay exactly as declared, because late-bound calls resolve by these
         /// numbers.
         /// </summary>
-        [dispid(1610809505)]
+        [DispId(1610809505)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void CreateConversationIndex([In][MarshalAs(UnmanagedType.Interface)] RDOMail ParentMessage, [In][MarshalAs(UnmanagedType.Struct)][Optional] object SubjectPrefix);
         /// <summary>
         /// SuppressReceipt controls whether marking the item read also triggers a read receipt.
         /// </summary>
-        [dispid(1610809498)]
+        [DispId(1610809498)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void MarkRead([In] bool SuppressReceipt);
         /// <summary>
         /// AddToCalendar decides whether the calendar entry linked to the meeting request is also
         /// written into the calendar, or only returned.
         /// </summary>
-        [dispid(1610874880)]
+        [DispId(1610874880)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOAppointmentItem GetAssociatedAppointment([In] bool AddToCalendar);
@@ -139,7 +133,7 @@ namespace Redemption
     [TypeLibType(4160)]
     public interface IRDONickName
     {
-        [dispid(1610743814)]
+        [DispId(1610743814)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOAddressEntry GetAddressEntry();
@@ -154,7 +148,7 @@ namespace Redemption
         /// Index is passed through unchanged to the collection, so its base follows that
         /// collection's own convention.
         /// </summary>
-        [dispid(1610743811)]
+        [DispId(1610743811)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDONickName Item([In] int Index);
@@ -163,7 +157,7 @@ namespace Redemption
         /// IEnumerator, which lets foreach work over the nicknames. The "new" keyword hides
         /// IEnumerable.GetEnumerator so that the COM-bound version is used.
         /// </summary>
-        [dispid(-4)]
+        [DispId(-4)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.5000.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
@@ -174,70 +168,70 @@ namespace Redemption
     [TypeLibType(4160)]
     public interface IRDONoteItem : IRDOMail
     {
-        [dispid(2)]
+        [DispId(2)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         int GetIDsFromNames([In][MarshalAs(UnmanagedType.BStr)] string GUID, [In][MarshalAs(UnmanagedType.Struct)] object ID);
-        [dispid(4)]
+        [DispId(4)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         PropList GetPropList([In] int Flags, [In][Optional][MarshalAs(UnmanagedType.Struct)] object UseUnicode);
-        [dispid(1)]
+        [DispId(1)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         NamedProperty GetNamesFromIDs([In][MarshalAs(UnmanagedType.IUnknown)] object MAPIProp, [In] int PropTag);
-        [dispid(5)]
+        [DispId(5)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void CopyTo([In][MarshalAs(UnmanagedType.Struct)] object DestObj);
-        [dispid(6)]
+        [DispId(6)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Save();
-        [dispid(70)]
+        [DispId(70)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Send();
-        [dispid(71)]
+        [DispId(71)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Import([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
-        [dispid(72)]
+        [DispId(72)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void SaveAs([In][MarshalAs(UnmanagedType.BStr)] string Path, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Type);
-        [dispid(55)]
+        [DispId(55)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Delete([In][Optional][MarshalAs(UnmanagedType.Struct)] object DeleteFlags);
-        [dispid(68)]
+        [DispId(68)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail Move([In][MarshalAs(UnmanagedType.Interface)] RDOFolder DestFolder);
-        [dispid(74)]
+        [DispId(74)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail Reply();
-        [dispid(75)]
+        [DispId(75)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail ReplyAll();
-        [dispid(76)]
+        [DispId(76)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         RDOMail Forward();
-        [dispid(83)]
+        [DispId(83)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void AbortSubmit();
-        [dispid(84)]
+        [DispId(84)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Display([In][MarshalAs(UnmanagedType.Struct)][Optional] object Modal, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
-        [dispid(85)]
+        [DispId(85)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void PrintOut([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
-        [dispid(86)]
+        [DispId(86)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void DoAction([In] rdoMessageAction Action, [In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
-        [dispid(87)]
+        [DispId(87)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void DesignForm([In][MarshalAs(UnmanagedType.Struct)][Optional] object ParentWnd);
-        [dispid(1610809505)]
+        [DispId(1610809505)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void CreateConversationIndex([In][MarshalAs(UnmanagedType.Interface)] RDOMail ParentMessage, [In][MarshalAs(UnmanagedType.Struct)][Optional] object SubjectPrefix);
-        [dispid(1610809498)]
+        [DispId(1610809498)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void MarkRead([In] bool SuppressReceipt);
     }
@@ -251,10 +245,10 @@ namespace Redemption
         /// Delete and Save on this account apply to the account definition in the profile, not to
         /// any messages.
         /// </summary>
-        [dispid(12)]
+        [DispId(12)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Delete();
-        [dispid(14)]
+        [DispId(14)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Save();
         /// <summary>
@@ -262,23 +256,23 @@ namespace Redemption
         /// member added after them still lands on the correct slot. They are not meant to be
         /// called.
         /// </summary>
-        [dispid(17)]
+        [DispId(17)]
         [TypeLibFunc(64)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void _ReservedMethod1();
-        [dispid(18)]
+        [DispId(18)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [TypeLibFunc(64)]
         void _ReservedMethod2();
-        [dispid(19)]
+        [DispId(19)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [TypeLibFunc(64)]
         void _ReservedMethod3();
-        [dispid(20)]
+        [DispId(20)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [TypeLibFunc(64)]
         void _ReservedMethod4();
-        [dispid(21)]
+        [DispId(21)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [TypeLibFunc(64)]
         void _ReservedMethod5();

@@ -7,11 +7,11 @@ namespace Redemption
     
     
     /// <summary>
-    /// TypeLibType 4160 marks the interface dual and dispatchable, so calls are bound by the DispId
+    /// TypeLibType marks the interface dual and dispatchable, so calls are bound by the DispId
     /// values below; the ids must stay as they are, even where the member order changes.
     /// </summary>
     [Guid("396d96a3-d780-48b2-9556-866e1f1604d6")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [ComImport()]
     public interface IRDOAccount
     {
@@ -28,34 +28,34 @@ namespace Redemption
 		/// reordering them shifts every later method onto the wrong entry.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		[TypeLibFunc(0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(0x11)]
 		void _ReservedMethod1();
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		[TypeLibFunc(0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(0x12)]
 		void _ReservedMethod2();
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		[TypeLibFunc(0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(0x13)]
 		void _ReservedMethod3();
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(20)]
-		[TypeLibFunc(0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		void _ReservedMethod4();
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(21)]
-		[TypeLibFunc(0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		void _ReservedMethod5();
     }
     
     [Guid("2486178b-171f-4bdf-a880-1359e642ac3f")]
     [ComImport()]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDOAccountOrderList : IEnumerable
     {
 		/// <summary>
@@ -80,7 +80,7 @@ namespace Redemption
     
     [Guid("ff711b41-292b-4de7-9f0e-96467a4e0d35")]
     [ComImport()]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDOAccounts : IEnumerable
     {
 		/// <summary>
@@ -132,7 +132,7 @@ namespace Redemption
     [Guid("6b8e3f2f-8aae-4482-8492-4bbbf71000ce")]
     [ComImport()]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface IRDOAccountsEvents
     {
 		[MethodImpl(MethodImplOptions.InternalCall)]
@@ -180,7 +180,7 @@ namespace Redemption
     public delegate void IRDOAccountsEvents_AccountRemoveEventHandler([In] int AccountID);
     
 	[Guid("ead0659f-52df-48e4-b758-5e4c05996dcc")]
-	[TypeLibType(0x1040)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	[ComImport]
     public interface IRDOAction
     {
@@ -189,7 +189,7 @@ namespace Redemption
 		void Delete();
     }
     
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("5db66c43-f720-49f7-8be5-0cb4c537d713")]
     [ComImport()]
     public interface IRDOActions : IEnumerable
@@ -212,14 +212,14 @@ namespace Redemption
 		void Remove([In] int Index);
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		[TypeLibFunc(0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(-4)]
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.5000.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
 		IEnumerator GetEnumerator();
     }
 
     [ComImport]
-    [TypeLibType(0x1040)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("3f5393d1-f833-4224-822e-68b3674f30c1")]
     public interface IRDOAddressBook : _MAPIProp
     {
@@ -317,7 +317,7 @@ namespace Redemption
 		RDOAddressEntries ResolveNameEx([MarshalAs(UnmanagedType.BStr), In] string Name);
     }
     
-    [ComImport, Guid("31aeb3b1-8cb7-490f-a0dc-ab76f0c56483"), TypeLibType(0x1040)]
+    [ComImport, Guid("31aeb3b1-8cb7-490f-a0dc-ab76f0c56483"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDOAddressEntries : IEnumerable
     {
 		/// <summary>
@@ -350,7 +350,7 @@ namespace Redemption
 		RDOAddressEntry Item([In, MarshalAs(UnmanagedType.Struct)] object Index);
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		[TypeLibFunc(0x40), DispId(-4)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(-4)]
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.5000.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
 		IEnumerator GetEnumerator();
     }
@@ -359,7 +359,7 @@ namespace Redemption
 	/// The address book search order; Add, Remove, IndexOf and SetIndex take either an address list
 	/// object or its entry id as a VARIANT.
 	/// </summary>
-	[Guid("ebcb6987-cb48-4083-87da-d5eda11fa2c3"), TypeLibType(4160), ComImport()]
+	[Guid("ebcb6987-cb48-4083-87da-d5eda11fa2c3"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport()]
     public interface IRDOAddressBookSearchPath
     {
 		[MethodImpl(MethodImplOptions.InternalCall)]

@@ -2,7 +2,7 @@ using System.Runtime.InteropServices;
 namespace Redemption
 {
 	/// <summary>Объявление RDOJournalItem</summary>
-	[ComImport, Guid("82BD1792-2C5A-404F-895A-4B765B3FE344"), TypeLibType((short) 4160)]
+	[ComImport, Guid("82BD1792-2C5A-404F-895A-4B765B3FE344"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	public interface IRDOJournalItem : IRDOMail
 	{
 		/// <summary>

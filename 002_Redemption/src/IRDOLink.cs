@@ -2,7 +2,7 @@ using System.Runtime.InteropServices;
 namespace Redemption
 {
 	/// <summary>Объявление RDOLink</summary>
-	[ComImport, TypeLibType((short) 4160), Guid("B1442519-608B-4607-8168-DDC2A983525B")]
+	[ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), Guid("B1442519-608B-4607-8168-DDC2A983525B")]
 	public interface IRDOLink
 	{
 		/// <summary>

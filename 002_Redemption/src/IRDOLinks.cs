@@ -3,7 +3,7 @@ using System.Collections;
 namespace Redemption
 {
 	/// <summary>Объявление RDOLinks</summary>
-	[ComImport, Guid("263FD351-546E-4CE8-BDB4-C7F1856B428B"), TypeLibType((short) 4160)]
+	[ComImport, Guid("263FD351-546E-4CE8-BDB4-C7F1856B428B"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	public interface IRDOLinks : IEnumerable
 	{
 		/// <summary>
@@ -28,7 +28,7 @@ namespace Redemption
 		/// foreach work. DispId -4 is the standard COM enumerator id.
 		/// </summary>
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.5000.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
-		[TypeLibFunc((short) 64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();
 	}

@@ -2,7 +2,7 @@ using System.Runtime.InteropServices;
 namespace Redemption
 {
 	/// <summary>Объявление RDOMAPIAccount</summary>
-	[ComImport, Guid("26BA706B-B151-4E19-BEC2-77E382739ECC"), TypeLibType((short) 4160)]
+	[ComImport, Guid("26BA706B-B151-4E19-BEC2-77E382739ECC"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	public interface IRDOMAPIAccount : IRDOAccount
 	{
 		/// <summary>
@@ -19,23 +19,23 @@ namespace Redemption
 		/// Hidden reserved slots keep the vtable layout aligned with the type library.
 		/// </summary>
 		[DispId(17)]
-		[TypeLibFunc((short) 64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		new void _ReservedMethod1();
 
 		[DispId(18)]
-		[TypeLibFunc((short) 64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		new void _ReservedMethod2();
 
-		[TypeLibFunc((short) 64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(19)]
 		new void _ReservedMethod3();
 
 		[DispId(20)]
-		[TypeLibFunc((short) 64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		new void _ReservedMethod4();
 
 		[DispId(21)]
-		[TypeLibFunc((short) 64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		new void _ReservedMethod5();
 	}
 }

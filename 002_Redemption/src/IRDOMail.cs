@@ -2,7 +2,7 @@ using System.Runtime.InteropServices;
 namespace Redemption
 {
 	/// <summary>Объявление RDOMail</summary>
-	[ComImport, TypeLibType((short) 4160), Guid("D85047E0-7767-4D48-86B6-28BDB5728ABB")]
+	[ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), Guid("D85047E0-7767-4D48-86B6-28BDB5728ABB")]
 	public interface IRDOMail : _MAPIProp
 	{
 		/// <summary>

@@ -2,7 +2,7 @@ using System.Runtime.InteropServices;
 namespace Redemption
 {
 	/// <summary>Объявление RDOMailEvents</summary>
-	[ComImport, TypeLibType((short) 4096), Guid("0D00E38E-315D-49D5-9331-80BC1559C0E7"), InterfaceType((short) 2)]
+	[ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable), Guid("0D00E38E-315D-49D5-9331-80BC1559C0E7"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
 	public interface IRDOMailEvents
 	{
 		/// <summary>

@@ -11,7 +11,7 @@ namespace Redemption
     /// COM interface for a search folder. Members are bound by DispId, not by name or position, so
     /// each DispId must match the type library entry it stands for.
     /// </summary>
-    [ComImport, TypeLibType(4160), Guid("3E8341D4-E4A2-4071-B9AD-E2D793136647")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), Guid("3E8341D4-E4A2-4071-B9AD-E2D793136647")]
     public interface IRDOSearchFolder : IRDOFolder
     {
         /// <summary>

@@ -12,7 +12,7 @@ namespace Redemption
     /// Collection of saved searches. It inherits IEnumerable so that foreach works through the
     /// DispId -4 enumerator below.
     /// </summary>
-    [ComImport, Guid("9EA8E230-FF38-4752-9396-D0EC0BB9452F"), TypeLibType(4160)]
+    [ComImport, Guid("9EA8E230-FF38-4752-9396-D0EC0BB9452F"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDOSearches : IEnumerable
     {
         /// <summary>

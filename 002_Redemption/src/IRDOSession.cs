@@ -13,7 +13,7 @@ namespace Redemption
     /// Main session interface. Logon or one of the Exchange or PST logon calls must succeed before
     /// the lookup members can reach a store.
     /// </summary>
-    [ComImport, TypeLibType(4160), Guid("E54C5168-AA8C-405F-9C14-A4037302BD9D")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), Guid("E54C5168-AA8C-405F-9C14-A4037302BD9D")]
     public interface IRDOSession
     {
         /// <summary>
@@ -85,10 +85,10 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6002001f)]
         RDOPstStore LogonPstStore([In, MarshalAs(UnmanagedType.BStr)] string Path, [In, MarshalAs(UnmanagedType.Struct), Optional] object Format, [MarshalAs(UnmanagedType.Struct), In, Optional] object DisplayName, [In, Optional, MarshalAs(UnmanagedType.Struct)] object Password, [In, Optional, MarshalAs(UnmanagedType.Struct)] object Encryption);
         /// <summary>
-        /// TypeLibFunc 0x40 marks this member hidden in the type library. It is still callable
+        /// FHidden marks this member hidden in the type library. It is still callable
         /// through this interface.
         /// </summary>
-        [TypeLibFunc(0x40), DispId(0x60020021), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x60020021), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void LogonExchangeMailboxEx([In, MarshalAs(UnmanagedType.BStr)] string User, [In, MarshalAs(UnmanagedType.BStr)] string ServerName, [In, Optional, MarshalAs(UnmanagedType.Struct)] object CanShowPrompt, [Optional, In, MarshalAs(UnmanagedType.Struct)] object UseRpcOverHttp, [Optional, In, MarshalAs(UnmanagedType.Struct)] object HttpProxyServer, [MarshalAs(UnmanagedType.Struct), Optional, In] object PrincipalName);
         /// <summary>
         /// Parent window and flags are VARIANTs, so a window handle must be boxed into an object

@@ -11,7 +11,7 @@ namespace Redemption
     /// InterfaceType 2 makes this a dispatch-only source interface. Events arrive through IDispatch
     /// by DispId, so OnNewMail must keep DispId 1.
     /// </summary>
-    [ComImport, Guid("BFFCC45C-D97E-48A1-9548-6796FA0334EC"), TypeLibType(0x1000), InterfaceType(2)]
+    [ComImport, Guid("BFFCC45C-D97E-48A1-9548-6796FA0334EC"), TypeLibType(TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IRDOSessionEvents
     {
         /// <summary>

@@ -10,7 +10,7 @@ namespace Redemption
     /// </summary>
     [ComImport]
     [Guid("19C7D2A9-DCF8-4459-A142-11AC87397917")]
-    [TypeLibType((short) 4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDOTaskItem : IRDOMail
     {
         /// <summary>

@@ -30,10 +30,9 @@ namespace Redemption
     /// <summary>
     /// No InterfaceType attribute is given, so the runtime treats this as a dual interface.
     /// Early-bound calls go by vtable slot in declaration order, so moving, inserting or deleting a
-    /// member shifts every later slot and calls the wrong method. TypeLibType 4160 is 4096 plus 64,
-    /// the FDispatchable and FDual flags.
+    /// member shifts every later slot and calls the wrong method.
     /// </summary>
-    [Guid("D80AC53D-E102-4A55-A265-529A626515E5"), TypeLibType(4160), DefaultMember("_Item"), ComImport]
+    [Guid("D80AC53D-E102-4A55-A265-529A626515E5"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), DefaultMember("_Item"), ComImport]
     public interface ISafeItems
     {
         /// <summary>
@@ -76,7 +75,7 @@ namespace Redemption
         [return: MarshalAs(UnmanagedType.Interface)]
         MessageItem _Item([In, MarshalAs(UnmanagedType.Struct)] object Index);
     }
-    [Guid("E3EC74BB-5522-462D-A00F-2728C53FCA04"), ComImport, TypeLibType(4160)]
+    [Guid("E3EC74BB-5522-462D-A00F-2728C53FCA04"), ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface ISafeJournalItem : _ISafeItem
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
@@ -94,7 +93,7 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245938)]
         void CopyTo([In] [MarshalAs(UnmanagedType.Struct)] object Item);
     }
-    [Guid("31CE2164-4D5C-4508-BCA7-B10E11D08E6B"), TypeLibType(4160), ComImport]
+    [Guid("31CE2164-4D5C-4508-BCA7-B10E11D08E6B"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafeMAPIFolder : _IBaseItem
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
@@ -106,7 +105,7 @@ namespace Redemption
     /// Each item interface declares the same five members with the same DispIds and signatures.
     /// Keep them in step so calls behave the same across item types.
     /// </summary>
-    [Guid("0A95BE2D-1543-46BE-AD6D-18653034BF87"), TypeLibType(4160), ComImport]
+    [Guid("0A95BE2D-1543-46BE-AD6D-18653034BF87"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafeMailItem : _ISafeItem
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
@@ -120,7 +119,7 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245938)]
         void CopyTo([In] [MarshalAs(UnmanagedType.Struct)] object Item);
     }
-    [Guid("F7919641-3978-4668-8388-7310329C800E"), TypeLibType((TypeLibTypeFlags)4160), ComImport]
+    [Guid("F7919641-3978-4668-8388-7310329C800E"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafeMeetingItem : _ISafeItem
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
@@ -134,7 +133,7 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245938)]
         void CopyTo([In] [MarshalAs(UnmanagedType.Struct)] object Item);
     }
-    [Guid("6A5D680A-8F9F-4752-A056-2C0273F60B4E"), TypeLibType((TypeLibTypeFlags)4160), ComImport]
+    [Guid("6A5D680A-8F9F-4752-A056-2C0273F60B4E"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafePostItem : _ISafeItem
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
@@ -148,7 +147,7 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245938)]
         void CopyTo([In] [MarshalAs(UnmanagedType.Struct)] object Item);
     }
-    [Guid("5C61669E-F0CE-4126-B365-316588E6228F"), TypeLibType((TypeLibTypeFlags)4160), ComImport]
+    [Guid("5C61669E-F0CE-4126-B365-316588E6228F"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafeRecipient
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(110)]
@@ -163,7 +162,7 @@ namespace Redemption
         [return: MarshalAs(UnmanagedType.BStr)]
         string FreeBusy([In] DateTime Start, [In] int MinPerChar, [In] [Optional][MarshalAs(UnmanagedType.Struct)] object CompleteFormat);
     }
-    [Guid("CACB61E0-AEEA-404D-88E1-7F3BCA8B8726"), TypeLibType((TypeLibTypeFlags)4160), ComImport]
+    [Guid("CACB61E0-AEEA-404D-88E1-7F3BCA8B8726"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafeRecipients : IEnumerable
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(111)]
@@ -193,7 +192,7 @@ namespace Redemption
         [return: MarshalAs(UnmanagedType.Interface)]
         SafeRecipient AddEx([In] [MarshalAs(UnmanagedType.BStr)] string Name, [In] [Optional][MarshalAs(UnmanagedType.Struct)] object Address, [In] [Optional][MarshalAs(UnmanagedType.Struct)] object AddressType, [In] [Optional][MarshalAs(UnmanagedType.Struct)] object Type);
     }
-    [Guid("03C3860D-86B7-4F36-924C-3B1AD93B4C79"), TypeLibType((TypeLibTypeFlags)4160), ComImport]
+    [Guid("03C3860D-86B7-4F36-924C-3B1AD93B4C79"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafeReportItem : _ISafeItem
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
@@ -207,7 +206,7 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245938)]
         void CopyTo([In] [MarshalAs(UnmanagedType.Struct)] object Item);
     }
-    [Guid("F961CE9D-AE2B-4CFB-887C-3A055FF685C9"), TypeLibType((TypeLibTypeFlags)4160), ComImport]
+    [Guid("F961CE9D-AE2B-4CFB-887C-3A055FF685C9"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface ISafeTaskItem : _ISafeItem
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245933)]
@@ -221,7 +220,7 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(12245938)]
         void CopyTo([In] [MarshalAs(UnmanagedType.Struct)] object Item);
     }
-    [Guid("0B8EDB8D-4575-4942-9C34-55591E415909"), ComImport, TypeLibType((TypeLibTypeFlags)4160)]
+    [Guid("0B8EDB8D-4575-4942-9C34-55591E415909"), ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface ITableFilter
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(1)]
@@ -246,7 +245,7 @@ namespace Redemption
     /// Members shared by the Safe*Item interfaces: Item takes the Outlook item to wrap, Body reads
     /// that item's body.
     /// </summary>
-    [Guid("DA4973F3-5E7A-4FAF-BD39-16007ABE2830"), TypeLibType(4160), ComImport]
+    [Guid("DA4973F3-5E7A-4FAF-BD39-16007ABE2830"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport]
     public interface _ISafeItem
     {
         [DispId(1)]

@@ -6,14 +6,14 @@ using System.Collections;
 namespace Redemption
 {
     /// <summary>
-    /// The GUID must match the interface ID in the type library. 4160 marks the interface as dual
+    /// The GUID must match the interface ID in the type library. The flags mark the interface as dual
     /// and dispatchable, so callers can reach members through the vtable and through IDispatch.
     /// Members are bound by their declared position, so reordering, inserting or removing any of
     /// them shifts every later call onto the wrong native slot.
     /// </summary>
     [Guid("3FE12D4F-CD08-4DAC-9DBB-D3107C63A169")]
     [ComImport]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDOMeetingItem : IRDOMail
     {
         /// <summary>
@@ -130,7 +130,7 @@ namespace Redemption
     /// </summary>
     [Guid("CE2FA5A0-AC17-413A-AFC5-5E8A76CBAD61")]
     [ComImport]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDONickName
     {
         [DispId(1610743814)]
@@ -141,7 +141,7 @@ namespace Redemption
     
     [Guid("61B2B0C1-5F1C-4DB8-8FF4-CF9BCB7C834B")]
     [ComImport]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDONicknames : IEnumerable
     {
         /// <summary>
@@ -165,7 +165,7 @@ namespace Redemption
     
     [Guid("5BA25695-866B-4043-8387-5E523079EB9A")]
     [ComImport]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDONoteItem : IRDOMail
     {
         [DispId(2)]
@@ -238,7 +238,7 @@ namespace Redemption
     
     [Guid("EA7B67A0-E213-49BD-9369-3E9970245286")]
     [ComImport]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IRDOPOP3Account : IRDOAccount
     {
         /// <summary>
@@ -252,29 +252,29 @@ namespace Redemption
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Save();
         /// <summary>
-        /// TypeLibFunc(64) marks these members as hidden. They must stay declared, so that any
-        /// member added after them still lands on the correct slot. They are not meant to be
+        /// FHidden marks these members as hidden. They must stay declared, so that any member
+        /// added after them still lands on the correct slot. They are not meant to be
         /// called.
         /// </summary>
         [DispId(17)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void _ReservedMethod1();
         [DispId(18)]
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void _ReservedMethod2();
         [DispId(19)]
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void _ReservedMethod3();
         [DispId(20)]
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void _ReservedMethod4();
         [DispId(21)]
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void _ReservedMethod5();
     }
 }
